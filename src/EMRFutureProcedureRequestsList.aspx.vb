@@ -1,6 +1,6 @@
 Imports Cylaza.Sysatro.CAS.Domain
 
-Partial Class EMR_EMRFutureProcedureRequestsList
+Partial Public Class EMR_EMRFutureProcedureRequestsList
     Inherits System.Web.UI.Page
     Dim _genFun As New GenFunction
 

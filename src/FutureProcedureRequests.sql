@@ -1,0 +1,10 @@
+-- The future procedure requests that the page lists; 8000-01-01 23:59:59 stands for "no date".
+CREATE TABLE IF NOT EXISTS FUTURE_PROCEDURE_REQUESTS (
+    PT_NO          VARCHAR(20)  NOT NULL,
+    PTC_PTNAME     VARCHAR(100) NOT NULL,
+    PRODESC        VARCHAR(200) NOT NULL,
+    FIC_PRIORITY   CHAR(1)      NOT NULL,
+    VSD_DATE       TIMESTAMP    NOT NULL,
+    REQUESTED_DATE TIMESTAMP    NOT NULL,
+    FUTURE_DATE    TIMESTAMP    NOT NULL
+);
