@@ -22,11 +22,11 @@ dotnet build src
 
 run=$(mktemp -d)
 chmod 755 "$run"
-pids=()
+fastcgi_pid=
 stop_postgres=
 cleanup() {
     [ -f "$run/nginx.pid" ] && kill "$(cat "$run/nginx.pid")" 2>/dev/null || true
-    [ ${#pids[@]} -gt 0 ] && kill "${pids[@]}" 2>/dev/null || true
+    [ -n "$fastcgi_pid" ] && kill "$fastcgi_pid" 2>/dev/null || true
     [ -n "$stop_postgres" ] && pg_ctlcluster "$stop_postgres" main stop || true
 }
 trap cleanup EXIT
@@ -63,7 +63,7 @@ http {
 }
 CONF
 fastcgi-mono-server4 /applications=/:"$root/src" /socket=tcp:127.0.0.1:$fastcgi_port > "$run/fastcgi.log" 2>&1 &
-pids+=($!)
+fastcgi_pid=$!
 nginx -c "$run/nginx.conf" -p "$run"
 
 url=http://127.0.0.1:$port/EMR/EMRFutureProcedureRequestsList.aspx
