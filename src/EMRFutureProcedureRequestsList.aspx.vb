@@ -25,6 +25,7 @@ Partial Public Class EMR_EMRFutureProcedureRequestsList
         ' to the search.
         Dim adDateFrom As DateTime
         Dim adDateTo As DateTime
+        DivFutureProLogMsg.InnerText = ""
 
         Try
 
@@ -49,8 +50,10 @@ Partial Public Class EMR_EMRFutureProcedureRequestsList
             End If
 
         Catch ex As Exception
-            ' Failures, including invalid dates, are only logged. The repeater is not rebound
-            ' here, so the page shows no error message.
+            ' Failures, including invalid dates, are logged and shown in place of the rows.
+            RptrFutureProLog.DataSource = New DataTable
+            RptrFutureProLog.DataBind()
+            DivFutureProLogMsg.InnerText = ex.Message
             _genFun.AddToLogFile("Method : " & Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & Web.HttpContext.Current.Request.RawUrl, ex, "", "")
             Exit Sub
         End Try
@@ -65,5 +68,6 @@ Partial Public Class EMR_EMRFutureProcedureRequestsList
         txtDateTo.Value = DateTime.Today.AddDays(1).ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture)
         RptrFutureProLog.DataSource = New DataTable
         RptrFutureProLog.DataBind()
+        DivFutureProLogMsg.InnerText = ""
     End Sub
 End Class

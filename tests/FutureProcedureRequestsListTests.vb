@@ -60,10 +60,13 @@ Public Class FutureProcedureRequestsListTests
     End Sub
 
     <Fact>
-    Public Sub AnInvalidFromDateListsNoRowsAndIsLogged()
+    Public Sub AnInvalidFromDateReplacesTheRowsWithItsMessageAndIsLogged()
         Dim logFile As String = Path.Combine(_siteDir, (From setting In _webConfig.Descendants("add") Where setting.@key = "LogFilePath").Single().@value)
         Dim logged As Long = If(File.Exists(logFile), New FileInfo(logFile).Length, 0)
-        Assert.Empty(Rows(Search(Open(), "2091-03-01", "03/03/2091")))
+        Dim failed As String = Search(Search(Open(), "01/03/2091", "03/03/2091"), "2091-03-01", "03/03/2091")
+        Assert.Empty(Rows(failed))
+        Assert.Contains("<div id=""DivFutureProLogMsg"">Invalid From Date</div>", failed)
+        Assert.Contains("<div id=""DivFutureProLogMsg""></div>", Search(failed, "01/03/2091", "03/03/2091"))
         Using log As New FileStream(logFile, FileMode.Open, FileAccess.Read, FileShare.ReadWrite)
             log.Seek(logged, SeekOrigin.Begin)
             Assert.Contains("Invalid From Date", New StreamReader(log).ReadToEnd())
